@@ -872,6 +872,9 @@ Public Class Form1
                                         End If
 
                                 End Select
+                                If maekey <> Keys.Add Then
+                                    imakey = maekey
+                                End If
 
                                 nyuuryoku.Text = Microsoft.VisualBasic.Left$(nyuuryoku.Text, mozisuu - 1) & presskey
                             End If
