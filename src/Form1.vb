@@ -105,9 +105,10 @@ Public Class Form1
         Dim f As New Form5 'タイトル画面
         f.ShowDialog(Me)
         f.Dispose()
-        ' closefg 1 closes the game instead of starting it.
+        ' closefg 1 closes the game instead of starting it, once Load has returned: Mono raises Load
+        ' while it creates the window and fails if the form is closed there.
         If GameState.closefg = 1 Then   '終了判定
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Me.Top = GameState.Pos_top
