@@ -59,7 +59,7 @@ Partial Class Form3
         '
         Me.AcceptButton = Me.touroku
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
-        Me.ClientSize = New System.Drawing.Size(272, 136)
+        Me.ClientSize = New System.Drawing.Size(272, 152)
         Me.ControlBox = False
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.touroku, Me.namae, Me.Label1})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

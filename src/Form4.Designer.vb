@@ -124,7 +124,7 @@ Partial Class Form4
         'Form4
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
-        Me.ClientSize = New System.Drawing.Size(272, 208)
+        Me.ClientSize = New System.Drawing.Size(272, 224)
         Me.ControlBox = False
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.modoru, Me.Label1, Me.Label2, Me.Label3, Me.Label4, Me.tokuten, Me.seikai, Me.miss, Me.saidairensa})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

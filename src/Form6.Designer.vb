@@ -31,14 +31,14 @@ Partial Class Form6
         Me.setumei.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.setumei.Location = New System.Drawing.Point(8, 8)
         Me.setumei.Name = "setumei"
-        Me.setumei.Size = New System.Drawing.Size(464, 360)
+        Me.setumei.Size = New System.Drawing.Size(464, 328)
         Me.setumei.TabIndex = 0
         Me.setumei.Text = "F1（スタート）でゲーム開始。出された問題を、携帯電話のように" & vbCrLf & _
             "テンキーで入力してEnterで答えます。" & vbCrLf & vbCrLf & _
             "７・８・９　あ行・か行・さ行" & vbCrLf & _
             "４・５・６　た行・な行・は行" & vbCrLf & _
             "１・２・３　ま行・や行・ら行" & vbCrLf & _
-            "０　　　　　わ行（わ・を・ん・ー）" & vbCrLf & _
+            "０　わ行（わ・を・ん・ー）" & vbCrLf & _
             "同じキーを続けて押すと、その行の次の文字になります。" & vbCrLf & vbCrLf & _
             "→　文字を確定する" & vbCrLf & _
             "＋　濁点・半濁点・小さい文字にする" & vbCrLf & _
@@ -54,7 +54,7 @@ Partial Class Form6
         'modoru
         '
         Me.modoru.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.modoru.Location = New System.Drawing.Point(192, 376)
+        Me.modoru.Location = New System.Drawing.Point(192, 344)
         Me.modoru.Name = "modoru"
         Me.modoru.Size = New System.Drawing.Size(96, 32)
         Me.modoru.TabIndex = 1
