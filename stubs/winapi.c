@@ -63,7 +63,7 @@ int mciSendStringA(const char *command, char *ret, int retlen, int callback)
             result = 0;
         }
     } else if (i >= 0 && (!strcmp(verb, "play") || !strcmp(verb, "stop"))) {
-        alias[i].playing = verb[1] == 'l';
+        alias[i].playing = !strcmp(verb, "play");
         result = 0;
     } else if (i >= 0 && !strcmp(verb, "status") && !strcmp(b, "mode")) {
         reply = alias[i].playing ? "playing" : "stopped";
