@@ -132,6 +132,7 @@ Public Class Form1
         mciSendString("open .\mus\CD.wav alias bgm3", r, 0, 0)
         mciSendString("open .\mus\GO.wav alias bgm4", r, 0, 0)
 
+        ProTimer.SynchronizingObject = Me   'ティックはフォームのスレッドで
         AddHandler ProTimer.Elapsed, AddressOf ProTimer_Tick
 
         def()
@@ -390,6 +391,7 @@ Public Class Form1
     'ゲーム中止
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         Playfg = 0
+        ProTimer.Stop()
         SoundStop()
         GameState.Pos_top = Me.Top
         GameState.Pos_left = Me.Left

@@ -105,13 +105,19 @@ Public Class JobTests
         Assert.Equal("playing", Music("bgm3"))
         Assert.Equal("stopped", Music("bgm2"))
 
+        ' The countdown ends the game on the board's own thread.
+        Dim board As Thread = Thread.CurrentThread, onBoard As Boolean
         Dim shown As String = Nothing
         Dim result As Thread = Answer(Of Form4)(Sub(r)
+                                                    onBoard = Thread.CurrentThread Is board
                                                     shown = String.Join(" ", r.tokuten.Text, r.seikai.Text, r.miss.Text, r.saidairensa.Text)
                                                     r.modoru.PerformClick()
                                                 End Sub)
-        Assert.True(result.Join(10000))
+        Do While result.IsAlive
+            Wait(50)
+        Loop
         Assert.Equal("10 1 0 1", shown)
+        Assert.True(onBoard)
         Wait(300)
         Assert.False(f.MenuItem9.Enabled)
         Assert.Equal("playing", Music("bgm4"))
@@ -181,13 +187,18 @@ Public Class JobTests
     Public Sub BackToTheTitleEndsTheGame()
         Dim f As Form1 = StartGame(1)
         f.MenuItem2.PerformClick()
-        Dim boardHidden As Boolean
+        Dim boardHidden As Boolean, timeAtTitle As String = Nothing, timeLater As String = Nothing
         Answer(Of Form5)(Sub(t)
                              boardHidden = Not f.Visible
+                             ' The countdown of the left game does not run on behind the title.
+                             timeAtTitle = Field(f, "d_time")
+                             Wait(300)
+                             timeLater = Field(f, "d_time")
                              t.syosinsya.PerformClick()
                          End Sub)
         f.MenuItem10.PerformClick()
         Assert.True(boardHidden)
+        Assert.Equal(timeAtTitle, timeLater)
         Assert.True(f.Visible)
         Assert.Equal(0, GameState.Level)
         Assert.True(f.MenuItem2.Enabled)

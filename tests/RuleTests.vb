@@ -144,6 +144,7 @@ Public Class RuleTests
         IO.File.WriteAllText("soundstop.ini", "")
         Press(f, Keys.F12)
         IO.File.Delete("soundstop.ini")
+        Wait(100) ' a tick sent before F12 is still shown
         shown = f.time.Text
         Wait(300)
         Assert.Equal(shown, f.time.Text)
