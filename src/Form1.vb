@@ -8,8 +8,8 @@ Imports System.Runtime.InteropServices
 Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Long) As Integer
-    Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Declare Function GetKeyState Lib "user32" (ByVal nVirtKey As Integer) As Integer
+    Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
     Public Const VK_NUMLOCK As Integer = &H90
     Public Const VK_CAPITAL As Integer = &H14
     Public Const KEYEVENTF_KEYUP As Integer = &H2

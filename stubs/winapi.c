@@ -13,12 +13,12 @@
 
 static int numlock;
 
-int GetKeyState(int64_t vk)
+int GetKeyState(int vk)
 {
     return vk == VK_NUMLOCK ? numlock : 0;
 }
 
-void keybd_event(uint8_t vk, uint8_t scan, int64_t flags, int64_t extra)
+void keybd_event(uint8_t vk, uint8_t scan, uint32_t flags, uintptr_t extra)
 {
     if (vk == VK_NUMLOCK && !(flags & KEYEVENTF_KEYUP))
         numlock = !numlock;

@@ -6,8 +6,8 @@
 ''' </summary>
 Friend Module Drive
     Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal command As String, ByVal reply As System.Text.StringBuilder, ByVal length As Integer, ByVal callback As Integer) As Integer
-    Declare Function GetKeyState Lib "user32" (ByVal key As Long) As Integer
-    Declare Sub keybd_event Lib "user32" (ByVal key As Byte, ByVal scan As Byte, ByVal flags As Long, ByVal extra As Long)
+    Declare Function GetKeyState Lib "user32" (ByVal key As Integer) As Integer
+    Declare Sub keybd_event Lib "user32" (ByVal key As Byte, ByVal scan As Byte, ByVal flags As Integer, ByVal extra As IntPtr)
 
     ReadOnly RowKeys() As Keys = {Keys.NumPad7, Keys.NumPad8, Keys.NumPad9, Keys.NumPad4, Keys.NumPad5, Keys.NumPad6, Keys.NumPad1, Keys.NumPad2, Keys.NumPad3, Keys.NumPad0}
 
