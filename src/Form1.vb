@@ -56,7 +56,8 @@ Public Class Form1
 
     ''' <summary>
     ''' These hold the OK and NG wav files for PlaySound with SND_MEMORY and SND_ASYNC. That call
-    ''' reads the bytes after it returns, so the buffers stay as fields for the life of the form.
+    ''' reads the bytes after it returns, so the buffers stay as fields, pinned for the life of the
+    ''' form.
     ''' </summary>
     Dim buffer1() As Byte                   'バッファー
     Dim buffer2() As Byte
@@ -476,6 +477,8 @@ Public Class Form1
         buffer1 = br.ReadBytes(CInt(Asm.GetManifestResourceStream("携帯タイピング.OK.wav").Length))
         br = New BinaryReader(Asm.GetManifestResourceStream("携帯タイピング.NG.wav"))
         buffer2 = br.ReadBytes(CInt(Asm.GetManifestResourceStream("携帯タイピング.NG.wav").Length))
+        GCHandle.Alloc(buffer1, GCHandleType.Pinned)
+        GCHandle.Alloc(buffer2, GCHandleType.Pinned)
 
 
         'ハイスコア
