@@ -1267,6 +1267,7 @@ Public Class Form1
             ' Int(2 * Rnd() + 1) - 1 gives 0 or 1, choosing one of the two pause images.
             r = Int(2 * Rnd() + 1) - 1    'キャラ
             Asm = [System].Reflection.Assembly.GetExecutingAssembly()
+            If Not WaitPB.Image Is Nothing Then WaitPB.Image.Dispose()
             If r = 0 Then
                 Image1 = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b1.jpg"))
                 WaitPB.Image = Image1
@@ -1472,6 +1473,7 @@ Public Class Form1
             ElseIf mozisuu > 11 And mozisuu < 23 Then
                 g.DrawLine(cursol, (mozisuu - 12) * 22 + Curfg2 * 22, 40, (mozisuu - 12) * 22 + 22 + Curfg2 * 22, 40) 'カーソル表示
             End If
+            g.Dispose()
 
             Curfg = 1
 
