@@ -438,7 +438,7 @@ Public Class Form1
     Private Sub loadfile()
 
         Dim tx$
-        Dim Asm As [System].Reflection.Assembly
+        Dim Asm As Assembly = Assembly.GetExecutingAssembly()
         Dim x% = 0, RStream As System.IO.StreamReader
         Dim y%, z%
         Dim br As BinaryReader
@@ -446,23 +446,17 @@ Public Class Form1
 
         '=========================AssemblyからImageをロード==============================
         '顔
-        Dim ImageAssembly As [System].Reflection.Assembly
-        Dim Image1 As Bitmap
-        ImageAssembly = [System].Reflection.Assembly.GetExecutingAssembly()
         For x = 0 To 3
             ' By their use in this form, kao(0) is the idle face, kao(1) playing, kao(2) correct
             ' and kao(3) wrong.
-            Image1 = New Bitmap(ImageAssembly.GetManifestResourceStream("携帯タイピング.kao" & x & ".jpg"))
-            kao(x) = Image1
+            kao(x) = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.kao" & x & ".jpg"))
         Next
         '問題
-        Asm = [System].Reflection.Assembly.GetExecutingAssembly()
         RStream = New System.IO.StreamReader(Asm.GetManifestResourceStream("携帯タイピング.mondai.txt"), System.Text.Encoding.GetEncoding("shift-jis"))
         x = 0
         ' toi holds at most 601 lines (0 to 600).
         Do While RStream.Peek() > -1
-            tx = RStream.ReadLine()
-            toi(x) = tx
+            toi(x) = RStream.ReadLine()
             x += 1
             toisuu += 1
         Loop
@@ -471,12 +465,10 @@ Public Class Form1
         toisuu -= 1
 
         '音楽wav
-        Asm = [System].Reflection.Assembly.GetExecutingAssembly()
         br = New BinaryReader(Asm.GetManifestResourceStream("携帯タイピング.OK.wav"))
-        ' Reads the whole resource into memory; a second stream is opened only to get its length.
-        buffer1 = br.ReadBytes(CInt(Asm.GetManifestResourceStream("携帯タイピング.OK.wav").Length))
+        buffer1 = br.ReadBytes(CInt(br.BaseStream.Length))
         br = New BinaryReader(Asm.GetManifestResourceStream("携帯タイピング.NG.wav"))
-        buffer2 = br.ReadBytes(CInt(Asm.GetManifestResourceStream("携帯タイピング.NG.wav").Length))
+        buffer2 = br.ReadBytes(CInt(br.BaseStream.Length))
         GCHandle.Alloc(buffer1, GCHandleType.Pinned)
         GCHandle.Alloc(buffer2, GCHandleType.Pinned)
 
@@ -1253,8 +1245,7 @@ Public Class Form1
     Private Sub PlayStop()
         ' This local r hides the StringBuilder field r within this method.
         Dim r As Integer
-        Dim Asm As [System].Reflection.Assembly
-        Dim Image1 As Bitmap
+        Dim Asm As Assembly
 
         ' Reads Playfg before callers change it. A value of 1 means the game is about to pause, so
         ' the overlay is shown; any other value hides it. Callers call this first, then update
@@ -1266,14 +1257,12 @@ Public Class Form1
             Randomize()     'ランダム
             ' Int(2 * Rnd() + 1) - 1 gives 0 or 1, choosing one of the two pause images.
             r = Int(2 * Rnd() + 1) - 1    'キャラ
-            Asm = [System].Reflection.Assembly.GetExecutingAssembly()
+            Asm = Assembly.GetExecutingAssembly()
             If Not WaitPB.Image Is Nothing Then WaitPB.Image.Dispose()
             If r = 0 Then
-                Image1 = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b1.jpg"))
-                WaitPB.Image = Image1
+                WaitPB.Image = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b1.jpg"))
             Else
-                Image1 = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b2.jpg"))
-                WaitPB.Image = Image1
+                WaitPB.Image = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b2.jpg"))
             End If
             WaitPB.Visible = True
             MenuItem2.Enabled = False
