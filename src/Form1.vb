@@ -442,7 +442,6 @@ Public Class Form1
         Dim x% = 0, RStream As System.IO.StreamReader
         Dim y%, z%
         Dim br As BinaryReader
-        Dim hijuu As Boolean = True   '比重
 
         '=========================AssemblyからImageをロード==============================
         '顔
@@ -474,7 +473,7 @@ Public Class Form1
 
 
         'ハイスコア
-        If File.Exists(HS_fn) = hijuu Then
+        If File.Exists(HS_fn) Then
 
             ' hiscore.txt is relative to the working directory. Lines alternate between column 0
             ' and column 1 of a row, and the row advances after column 1. GameOver writes the same
