@@ -1242,8 +1242,7 @@ Public Class Form1
 
     'ポーズ
     Private Sub PlayStop()
-        ' This local r hides the StringBuilder field r within this method.
-        Dim r As Integer
+        Dim chara As Integer
         Dim Asm As Assembly
 
         ' Reads Playfg before callers change it. A value of 1 means the game is about to pause, so
@@ -1255,10 +1254,10 @@ Public Class Form1
             WaitPB.Height = 416
             Randomize()     'ランダム
             ' Int(2 * Rnd() + 1) - 1 gives 0 or 1, choosing one of the two pause images.
-            r = Int(2 * Rnd() + 1) - 1    'キャラ
+            chara = Int(2 * Rnd() + 1) - 1    'キャラ
             Asm = Assembly.GetExecutingAssembly()
             If Not WaitPB.Image Is Nothing Then WaitPB.Image.Dispose()
-            If r = 0 Then
+            If chara = 0 Then
                 WaitPB.Image = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b1.jpg"))
             Else
                 WaitPB.Image = New Bitmap(Asm.GetManifestResourceStream("携帯タイピング.b2.jpg"))
