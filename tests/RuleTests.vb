@@ -1,4 +1,4 @@
-''' <summary>The rules that the jobs rest on: the keypad, the answer, the questions and the table.</summary>
+''' <summary>The rules that play rests on: the keypad, the answer, the questions and the table.</summary>
 Public Class RuleTests
 
     Private Function NewGame(ByVal level As Integer) As Form1

@@ -1,5 +1,5 @@
-''' <summary>One test a job of the game, each played through Form1 and its dialogs.</summary>
-Public Class JobTests
+''' <summary>One test for each thing the player does, each played through Form1 and its dialogs.</summary>
+Public Class PlayTests
 
     <Fact>
     Public Sub TitlePicksTheModeWhileTheBoardWaitsHidden()
